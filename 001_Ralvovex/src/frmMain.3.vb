@@ -105,8 +105,9 @@ Partial Public Class frmMain
                 For lngImsg = 1 To lngFolderItemsCount
                     Dim bErr As Boolean = False
                     ' The item is fetched before the stop check, so stopping happens between items
-                    ' and never in the middle of a test.
-                    rdmItem = rdoFolder2.Items.Item(lngImsg)
+                    ' and never in the middle of a test. Items moved out of the folder so far are
+                    ' taken off the index, as the live folder shrinks under Move.
+                    rdmItem = rdoFolder2.Items.Item(lngImsg - (lngFolderItemsCount - rdoFolder2.Items.Count))
                     If btnStart.Text = "Stopping" Then
                         frmLog.LogAppend("(stopped by user)", True, False)
                         Exit For
@@ -500,8 +501,8 @@ Partial Public Class frmMain
 
                     ' Each subfolder's COM wrapper is released as soon as its recursion returns,
                     ' and a collection is forced, so MAPI objects don't pile up during a deep
-                    ' walk.
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(rdoFolder2Item)
+                    ' walk. Only a COM object can be released.
+                    If System.Runtime.InteropServices.Marshal.IsComObject(rdoFolder2Item) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(rdoFolder2Item)
                     System.GC.Collect()
 
                     If btnStart.Text = "Stopping" Then

@@ -694,6 +694,7 @@ Partial Class frmMain
 		Me.ucFldTarget.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
 		Me.ucFldTarget.Folderlabel = ""
+		Me.ucFldTarget.DataBindings.Add(New System.Windows.Forms.Binding("Folderpath", My.MySettings.Default, "strFolderTarget", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
 		Me.ucFldTarget.Folderpath = My.MySettings.Default.strFolderTarget
 		Me.ucFldTarget.Location = New System.Drawing.Point(142, 31)
 		Me.ucFldTarget.Name = "ucFldTarget"
