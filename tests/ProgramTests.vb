@@ -65,7 +65,7 @@ Public Class ProgramTests
         Assert.EndsWith("Profile=Other", LogOf(frm))
         frm.txtWordsSubject.Text = "not saved"
         Answering(Sub() Click(frm.lnklblProfiles), "Cancel")
-        Assert.Equal("", Settings.Default.strWordsSubject)
+        Assert.Equal({"Other", ""}, {Settings.Default.strProfile, Settings.Default.strWordsSubject})
     End Sub
 
     <Fact>

@@ -55,7 +55,7 @@ Partial Class ucFolderBrowse
         '
         Me.btnBrowse.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.btnBrowse.Name = "btnBrowse"
-        Me.btnBrowse.Size = New System.Drawing.Size(30, 22)
+        Me.btnBrowse.Size = New System.Drawing.Size(39, 23)
         Me.btnBrowse.TabIndex = 2
         Me.btnBrowse.Text = "..."
         Me.btnBrowse.UseVisualStyleBackColor = True
