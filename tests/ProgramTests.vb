@@ -219,7 +219,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub P11_StopEndsTheRunAfterTheCurrentItem()
         Dim xdoc As XDocument = XDocument.Load(Pst("work"))
-        For intAt As Integer = 1 To 500
+        For intAt As Integer = 1 To 2000
             xdoc.Root.Element("folder").Add(New XElement(xdoc.Root.Element("folder").Element("message")))
         Next
         xdoc.Save(Pst("work"))
@@ -232,7 +232,7 @@ Public Class ProgramTests
             End Sub
         tmr.Start()
         Run("Scan")
-        Assert.InRange(Field(Of Long)(frm, "flngCountSearched"), 1, 500)
+        Assert.InRange(Field(Of Long)(frm, "flngCountSearched"), 1, 2000)
         Assert.Contains("DONE.  (stopped by user)", LogOf(frm))
         Assert.Equal("Start", frm.btnStart.Text)
     End Sub

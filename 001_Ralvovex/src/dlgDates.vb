@@ -12,7 +12,7 @@ Public Class dlgDates
             "",
             "Ranges (entries joined by "",""; a range joined by ""-""):",
             "  5/1/2003                     that one day",
-            "  1/20/2003-5/20/2003          from the first day to the last, both included",
+            "  1/20/2003-5/20/2003          first to last day, both included",
             "  1/1/2002-1/31/2002,6/1/2002  a range and another day"})
     End Sub
 
