@@ -144,7 +144,7 @@ Public Class frmLog
 		strBody &= "2. Preferences (tab)... Email Options (button)" & Environment.NewLine
 		strBody &= "3. Uncheck 'Remove extra line breaks in plain text messages'" + Environment.NewLine
 
-		' The log text, with the footer above when bIncludeFooter.
+		' The log text, followed by the footer built above when bIncludeFooter.
 		Using msg As New System.Net.Mail.MailMessage(strFrom, strTo, strSubject, txtLog.Text & If(bIncludeFooter, strBody, ""))
 			If strAttachfile <> "" Then msg.Attachments.Add(New System.Net.Mail.Attachment(strAttachfile))
 			Dim smtp As New System.Net.Mail.SmtpClient(strServer)
