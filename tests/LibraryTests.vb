@@ -328,7 +328,13 @@ Public Class LibraryTests
         splash.QueueMsg("second")
         Dim seen As New List(Of String)
         Dim dtEnd As Date = Now.AddSeconds(5)
+        ' The caller works on after the queue has emptied and the timer has stopped.
+        Do While splash.tmrNextmsg.Enabled AndAlso Now < dtEnd
+            Application.DoEvents()
+            If seen.LastOrDefault() <> splash.lblMsg.Text Then seen.Add(splash.lblMsg.Text)
+        Loop
         splash.CloseAfterQueue()
+        dtEnd = Now.AddSeconds(2)
         Do While splash.Visible AndAlso Now < dtEnd
             Application.DoEvents()
             If seen.LastOrDefault() <> splash.lblMsg.Text Then seen.Add(splash.lblMsg.Text)

@@ -24,6 +24,7 @@ Public Class frmSplashMsg
 
 	Public Sub CloseAfterQueue()
 		Me.colString.Add("(Done)")
+		tmrNextmsg.Enabled = True
 	End Sub
 
 	Public Sub QueueMsg(ByVal strMsg As String)
