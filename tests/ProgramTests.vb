@@ -54,13 +54,18 @@ Public Class ProgramTests
         Assert.EndsWith(" v1.0", frm.Text)
     End Sub
 
-    <Fact>
-    Public Sub P2_ProfileDialogKeepsOrReloads()
+    ''' <summary>Chooses the profile in frmProfiles, opened by its link, and OK.</summary>
+    Private Sub Profile(ByVal strProfile As String)
         Answering(Sub() Click(frm.lnklblProfiles), New Action(Of Form)(
             Sub(f)
-                CType(f, frmProfiles).lstProfiles.SelectedItem = "Other"
+                CType(f, frmProfiles).lstProfiles.SelectedItem = strProfile
                 CType(f, frmProfiles).btnOK.PerformClick()
             End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub P2_ProfileDialogKeepsOrReloads()
+        Profile("Other")
         Assert.Equal("Other", Settings.Default.strProfile)
         Assert.EndsWith("Profile=Other", LogOf(frm))
         frm.txtWordsSubject.Text = "not saved"
@@ -75,17 +80,33 @@ Public Class ProgramTests
         Assert.Equal({"'Nope' is not a valid Outlook profile.  Use 'select profile' first."}, Prompts)
         Assert.Equal(2, Settings.Default.strsStores.Count)
 
-        Settings.Default.strProfile = "Outlook"
+        ' As on a first start: no saved user settings.
+        For Each strFile As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories)
+            If strFile.Contains("Ralvovex.Tests") Then File.Delete(strFile)
+        Next
+        Settings.Default.Reload()
+        ' After a change of profile the dialog lists that profile's stores.
+        Dim lstRows As New List(Of Integer)
+        Profile("Other")
+        Answering(Sub() Click(frm.lnklblSelectStores), New Action(Of Form)(
+            Sub(f)
+                lstRows.Add(CType(f, frmStores).TbStoresDataGridView.Rows.Count)
+                f.Close()
+            End Sub))
+        Profile("Outlook")
         Answering(Sub() frm.tsmi_Stores_SelectPSTs.PerformClick(), New Action(Of Form)(
             Sub(f)
                 Dim grid As DataGridView = CType(f, frmStores).TbStoresDataGridView
-                Assert.Equal({True, True}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CBool(r.Cells(0).Value)))
-                grid.Rows(1).Cells(0).Value = False
+                lstRows.Add(grid.Rows.Count)
+                grid.Rows(0).Cells(0).Value = True
                 CType(f, frmStores).btnOK.PerformClick()
             End Sub))
-        Assert.Equal({"Personal Folders|" & Dir & "|personal.pst|P1"}, Settings.Default.strsStores.Cast(Of String)())
+        Assert.Equal({0, 2}, lstRows)
         Assert.Equal(1, frm.dgvStores.Rows.Count)
         Assert.Contains("Total 1 stores :5 items", LogOf(frm))
+        ' Read back as the next start reads them.
+        Settings.Default.Reload()
+        Assert.Equal({"Personal Folders|" & Dir & "|personal.pst|P1"}, Settings.Default.strsStores.Cast(Of String)())
     End Sub
 
     <Fact>

@@ -220,7 +220,8 @@ Partial Public Class frmMain
                 End If
             Next R
 
-            'save to settings
+            'save to settings; assigned again, or a list that was never saved before is not written
+            My.Settings.strsStores = My.Settings.strsStores
             My.Settings.Save()
 
             'show on form

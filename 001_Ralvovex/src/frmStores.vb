@@ -10,7 +10,10 @@ Public Class frmStores
     Public frmLog As frmLog
 
     Private Sub frmStores_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        If Not rdmSession.LoggedOn Then
+        ' Logs on only if the session is not already logged on, and logs off at the end only in that
+        ' case, so a session opened elsewhere stays open.
+        Dim boolSessionPrevLoggedOn As Boolean = rdmSession.LoggedOn
+        If Not boolSessionPrevLoggedOn Then
             frmLog.LogAppend("Logging on to '" & My.Settings.strProfile & "'...", True, False)
             rdmSession.Logon(My.Settings.strProfile)
             frmLog.LogAppend("OK", False, False)
@@ -25,6 +28,7 @@ Public Class frmStores
                     clsFileUtils.PathPart(.PstPath, clsFileUtils.PathParts.File), .EntryID)
             End With
         Next
+        If Not boolSessionPrevLoggedOn Then rdmSession.Logoff()
         TbStoresDataGridView.AutoResizeColumns()
     End Sub
 
