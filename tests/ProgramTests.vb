@@ -26,8 +26,8 @@ Public Class ProgramTests
 
     ''' <summary>Runs Start with the operation, answering prompts in turn; the hits found.</summary>
     Private Function Run(ByVal strOperation As String, ParamArray answers() As Object) As Long
-        Settings.Default.strOperation = strOperation
-        frm.TabControl1.SelectedTab = frm.tabSearch
+        Tab(frm.tabSearch)
+        frm.cboOperation.SelectedIndex = frm.cboOperation.Items.IndexOf(strOperation)
         Answering(Sub() frm.btnStart.PerformClick(), answers)
         Return Field(Of Long)(frm, "flngCountFound")
     End Function
@@ -50,6 +50,7 @@ Public Class ProgramTests
         Assert.Equal(frm.Top + frm.Height, log.Top)
         Assert.EndsWith("Ready", log.LogText())
         Assert.Equal({"Outlook", "All", "Scan", "GB"}, {Settings.Default.strProfile, Settings.Default.strLogging, Settings.Default.strOperation, Settings.Default.strSplitScale})
+        Assert.Equal({"Outlook", "All", "Scan", "GB"}, {frm.strProfile.Text, frm.cboLogging.Text, frm.cboOperation.Text, frm.cboSizeScale.Text})
         Assert.Equal({"Personal Folders", "Work"}, frm.dgvStores.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("PSTName").Value)))
         Assert.EndsWith(" v1.0", frm.Text)
     End Sub
@@ -70,7 +71,7 @@ Public Class ProgramTests
         Assert.EndsWith("Profile=Other", LogOf(frm))
         frm.txtWordsSubject.Text = "not saved"
         Answering(Sub() Click(frm.lnklblProfiles), "Cancel")
-        Assert.Equal({"Other", ""}, {Settings.Default.strProfile, Settings.Default.strWordsSubject})
+        Assert.Equal({"Other", "", "Other", ""}, {Settings.Default.strProfile, Settings.Default.strWordsSubject, frm.strProfile.Text, frm.txtWordsSubject.Text})
     End Sub
 
     <Fact>
@@ -412,7 +413,7 @@ Public Class ProgramTests
         Tab(frm.tabResults)
         File.WriteAllText(Path.Combine(Out, "Archive.part1.pst"), "<store name='full' entryid='F1'><!--" & New String("x"c, 1100000) & "--></store>")
         Settings.Default.intSplitVal = 1
-        Settings.Default.strSplitScale = "MB"
+        frm.cboSizeScale.SelectedIndex = frm.cboSizeScale.Items.IndexOf("MB")
         Settings.Default.bMergeAsk = False
         frm.chkSplitSize.Checked = True
         Run("Copy")
@@ -440,7 +441,8 @@ Public Class ProgramTests
     Public Sub Rule_Logging(ByVal strLogging As String, ByVal intLines As Integer)
         Tab(frm.tabCriteria)
         frm.txtWordsSubject.Text = "invoice"
-        Settings.Default.strLogging = strLogging
+        Tab(frm.tabSearch)
+        frm.cboLogging.SelectedIndex = frm.cboLogging.Items.IndexOf(strLogging)
         Run("Scan")
         Assert.Equal(intLines, ItemLines())
     End Sub

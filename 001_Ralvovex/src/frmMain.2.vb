@@ -9,6 +9,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private frmLog As New frmLog
+    Private WithEvents fSettings As My.MySettings = My.Settings
 
 
     'Redemption
@@ -30,6 +31,7 @@ Partial Public Class frmMain
     ''' Logoff only when still logged on, because a completed run has already logged off.
     ''' </summary>
     Private Sub frmMain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        fSettings = Nothing
         If frdmSession.LoggedOn Then
             frdmSession.Logoff()
         End If
@@ -138,6 +140,23 @@ Partial Public Class frmMain
 
         My.Settings.Save()
 
+    End Sub
+
+    ''' <summary>
+    ''' Shows a setting that the code has changed or reloaded in the controls bound to it, which
+    ''' Mono's data binding does not do by itself.
+    ''' </summary>
+    Private Sub fSettings_PropertyChanged(ByVal sender As Object, ByVal e As ComponentModel.PropertyChangedEventArgs) Handles fSettings.PropertyChanged
+        BindingsRead(Me, e.PropertyName)
+    End Sub
+
+    Private Sub BindingsRead(ByVal ctl As Control, ByVal strSetting As String)
+        For Each bnd As Binding In ctl.DataBindings
+            If bnd.BindingMemberInfo.BindingField = strSetting Then bnd.ReadValue()
+        Next
+        For Each ctlChild As Control In ctl.Controls
+            BindingsRead(ctlChild, strSetting)
+        Next
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnklblProfiles.LinkClicked

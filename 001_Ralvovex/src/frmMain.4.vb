@@ -127,6 +127,7 @@ Partial Public Class frmMain
 
 
    Private Sub cboSizeScale_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboSizeScale.SelectedIndexChanged
+      My.Settings.strSplitScale = cboSizeScale.Text
       'refresh sample
 
       UpdateSamplePSTName()
@@ -134,6 +135,7 @@ Partial Public Class frmMain
    End Sub
 
    Private Sub cboDateScale_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboDateScale.SelectedIndexChanged
+      My.Settings.strDateScale = cboDateScale.Text
       'refresh sample
       UpdateSamplePSTName()
 
@@ -188,6 +190,7 @@ Partial Public Class frmMain
    End Sub
 
    Private Sub cboLogging_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboLogging.SelectedIndexChanged
+      My.Settings.strLogging = cboLogging.Text
 
       ' A Start button showing "Stop" is taken to mean a run is in progress. Logging changes
       ' outside a run are not written to the log.
@@ -195,6 +198,10 @@ Partial Public Class frmMain
          frmLog.LogAppend("--- Logging changed by user to " & cboLogging.Text, True, False)
       End If
 
+   End Sub
+
+   Private Sub cboOperation_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboOperation.SelectedIndexChanged
+      My.Settings.strOperation = cboOperation.Text
    End Sub
 
    Private Sub OpenContainingStores()
