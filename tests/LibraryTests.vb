@@ -327,18 +327,18 @@ Public Class LibraryTests
         splash.QueueMsg("first")
         splash.QueueMsg("second")
         Dim seen As New List(Of String)
-        Dim dtEnd As Date = Now.AddSeconds(5)
+        ' Records each message shown while busy() holds, for intSecs at the most.
+        Dim watch = Sub(busy As Func(Of Boolean), intSecs As Integer)
+                        Dim dtEnd As Date = Now.AddSeconds(intSecs)
+                        Do While busy() AndAlso Now < dtEnd
+                            Application.DoEvents()
+                            If seen.LastOrDefault() <> splash.lblMsg.Text Then seen.Add(splash.lblMsg.Text)
+                        Loop
+                    End Sub
         ' The caller works on after the queue has emptied and the timer has stopped.
-        Do While splash.tmrNextmsg.Enabled AndAlso Now < dtEnd
-            Application.DoEvents()
-            If seen.LastOrDefault() <> splash.lblMsg.Text Then seen.Add(splash.lblMsg.Text)
-        Loop
+        watch(Function() splash.tmrNextmsg.Enabled, 5)
         splash.CloseAfterQueue()
-        dtEnd = Now.AddSeconds(2)
-        Do While splash.Visible AndAlso Now < dtEnd
-            Application.DoEvents()
-            If seen.LastOrDefault() <> splash.lblMsg.Text Then seen.Add(splash.lblMsg.Text)
-        Loop
+        watch(Function() splash.Visible, 2)
         Assert.False(splash.Visible)
         Assert.Equal({"first", "second", "(Done)"}, seen)
         Assert.EndsWith("first" & Environment.NewLine & "second", splash.txtHistory.Text)

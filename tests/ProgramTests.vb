@@ -81,28 +81,33 @@ Public Class ProgramTests
         Assert.Equal({"'Nope' is not a valid Outlook profile.  Use 'select profile' first."}, Prompts)
         Assert.Equal(2, Settings.Default.strsStores.Count)
 
+        ' The ticks of each stores dialog as it opens; stores already chosen start ticked.
+        Dim lstTicks As New List(Of String)
+        Dim ticks As Func(Of Form, String) = Function(f) String.Join(",", CType(f, frmStores).TbStoresDataGridView.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CBool(r.Cells(0).Value)))
+        Dim look As New Action(Of Form)(
+            Sub(f)
+                lstTicks.Add(ticks(f))
+                f.Close()
+            End Sub)
+        Settings.Default.strProfile = "Outlook"
+        Answering(Sub() Click(frm.lnklblSelectStores), look)
+
         ' As on a first start: no saved user settings.
         For Each strFile As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories)
             If strFile.Contains("Ralvovex.Tests") Then File.Delete(strFile)
         Next
         Settings.Default.Reload()
         ' After a change of profile the dialog lists that profile's stores.
-        Dim lstRows As New List(Of Integer)
         Profile("Other")
-        Answering(Sub() Click(frm.lnklblSelectStores), New Action(Of Form)(
-            Sub(f)
-                lstRows.Add(CType(f, frmStores).TbStoresDataGridView.Rows.Count)
-                f.Close()
-            End Sub))
+        Answering(Sub() Click(frm.lnklblSelectStores), look)
         Profile("Outlook")
         Answering(Sub() frm.tsmi_Stores_SelectPSTs.PerformClick(), New Action(Of Form)(
             Sub(f)
-                Dim grid As DataGridView = CType(f, frmStores).TbStoresDataGridView
-                lstRows.Add(grid.Rows.Count)
-                grid.Rows(0).Cells(0).Value = True
+                lstTicks.Add(ticks(f))
+                CType(f, frmStores).TbStoresDataGridView.Rows(0).Cells(0).Value = True
                 CType(f, frmStores).btnOK.PerformClick()
             End Sub))
-        Assert.Equal({0, 2}, lstRows)
+        Assert.Equal({"True,True", "", "False,False"}, lstTicks)
         Assert.Equal(1, frm.dgvStores.Rows.Count)
         Assert.Contains("Total 1 stores :5 items", LogOf(frm))
         ' Read back as the next start reads them.
