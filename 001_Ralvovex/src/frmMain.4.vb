@@ -180,7 +180,7 @@ Partial Public Class frmMain
       chkSplitSize.Checked = False
       chkSplitDate.Checked = False
 
-      cboSizeScale.Text = 2
+      NumericUpDown1.Value = 2
       cboSizeScale.Text = "GB"
       cboDateScale.Text = "Year"
 
