@@ -148,7 +148,9 @@ Public Class LibraryTests
         Assert.False(Directory.Exists(Tmp("flat/sub")))
         Dim pbar As New ProgressBar()
         File.SetLastWriteTimeUtc(Tmp("src/sub/f.txt"), #1/1/2020#)
-        clsFileUtils.FileCopyWithProgress(Tmp("src/sub/f.txt"), Tmp("big.txt"), pbar)
+        Using reader As New FileStream(Tmp("src/sub/f.txt"), FileMode.Open, FileAccess.Read, FileShare.Read)
+            clsFileUtils.FileCopyWithProgress(Tmp("src/sub/f.txt"), Tmp("big.txt"), pbar)
+        End Using
         Assert.Equal(100, pbar.Value)
         Assert.True(clsFileUtils.FileCompare(Tmp("src/sub/f.txt"), Tmp("big.txt")))
         ' Mono keeps ReadOnly in the mode bits; root is never refused a write, so Mono reports
@@ -201,13 +203,18 @@ Public Class LibraryTests
         Assert.Equal({"1", "Personal|C:\mail\personal.pst"}, clsRegistry.OutlookPSTFiles2())
         Assert.Equal({Nothing, "Personal,C:\mail\personal.pst"}, clsRegistry.OutlookPSTFiles("Outlook"))
         Assert.Equal({"1", "PST|Personal|C:\mail\personal.pst"}, clsRegistry.OutlookServices2())
-        Assert.Equal({"", "", "3", "Personal|C:\mail\personal.pst"}, clsRegistry.OutlookServices().OrderBy(Function(x) x))
+        Registry.CurrentUser.CreateSubKey("Software\Microsoft\Office\16.0\Outlook\Profiles\Outlook\13dbb0c8aa05101a9bb000aa002fc45a").SetValue("001e3d09", "MSEMS")
+        Registry.CurrentUser.OpenSubKey("Software\Microsoft\Office\16.0\Outlook\Profiles\Outlook\13dbb0c8aa05101a9bb000aa002fc45a", True).SetValue("001f3001", Text.Encoding.Unicode.GetBytes("Mailbox - Ann" & ChrW(0)))
+        Assert.Equal({"*0102030405060708090a0b0c0d0e0f10|Personal|C:\mail\personal.pst", "0a0d020000000000c000000000000046|Unknown service 0 subkeys, 1 subvalues",
+                      "13dbb0c8aa05101a9bb000aa002fc45a|Mailbox - Ann", "4", "9207f3e0a3b11019908b08002b2a56c2|Unknown service 0 subkeys, 1 subvalues"}, clsRegistry.OutlookServices().OrderBy(Function(x) x))
         Assert.Equal("C:\mail\archive.pst", clsRegistry.OutlookDefaultArchiveLocation())
         Assert.True(clsRegistry.RegKeyExists("Outlook.Application", "CLASSES_ROOT"))
         Assert.False(clsRegistry.RegKeyExists("Software\None"))
         Dim strType As String = ""
         Assert.True(clsRegistry.RegValueExists(Registry.ClassesRoot.OpenSubKey("Outlook.Application\CurVer"), "", strType))
         Assert.Equal("System.String", strType)
+        Registry.ClassesRoot.DeleteSubKeyTree("Outlook.Application")
+        Assert.Equal({"0"}, clsRegistry.OutlookPSTFiles2())
     End Sub
 
     <Fact>
@@ -289,20 +296,20 @@ Public Class LibraryTests
         Dim xdoc As New Xml.XmlDocument()
         xdoc.LoadXml("<r><s>a &lt; b</s><d>2003-02-10</d><b>1</b><t>true</t><n>2.5</n><x>abc</x><k>1536</k></r>")
         Dim ns As New Xml.XmlNamespaceManager(xdoc.NameTable)
-        Assert.Equal({"a < b", CObj(#2/10/2003#), True, 2.5R, 0, Nothing, Nothing},
+        Assert.Equal({"a < b", CObj(#2/10/2003#), True, 2.5R, 0, Nothing, Nothing, True},
             {clsXML.NodeToObject(xdoc.DocumentElement, ns, "s"), clsXML.NodeToObject(xdoc.DocumentElement, ns, "d", "date"),
              clsXML.NodeToObject(xdoc.DocumentElement, ns, "b", "boolean"), clsXML.NodeToObject(xdoc.DocumentElement, ns, "n", "number"),
              clsXML.NodeToObject(xdoc.DocumentElement, ns, "x", "number"), clsXML.NodeToObject(xdoc.DocumentElement, ns, "none"),
-             clsXML.NodeToObject(xdoc.DocumentElement, ns, "x", "date")})
-        Assert.Equal({"a < b", "a &lt; b", CObj(#2/10/2003#), "1.5 KB", True},
+             clsXML.NodeToObject(xdoc.DocumentElement, ns, "x", "date"), clsXML.NodeToObject(xdoc.DocumentElement, ns, "t", "boolean")})
+        Assert.Equal({"a < b", "a &lt; b", CObj(#2/10/2003#), "1.5 KB", True, Nothing},
             {clsXML.GetFirstElem(xdoc, "s"), clsXML.GetFirstElem(xdoc, "s", "html"), clsXML.GetFirstElem(xdoc, "d", "date"),
-             clsXML.GetFirstElem(xdoc, "k", "bytes"), clsXML.GetFirstElem(xdoc, "t", "boolean")})
+             clsXML.GetFirstElem(xdoc, "k", "bytes"), clsXML.GetFirstElem(xdoc, "t", "boolean"), clsXML.GetFirstElem(xdoc, "none")})
     End Sub
 
     <Theory>
     <InlineData(clsListViewSorter.SortTypeEnum.StringCol, "b|a|c", "a|b|c")>
     <InlineData(clsListViewSorter.SortTypeEnum.DateCol, "3/1/2003|12/1/2002|1/5/2003", "12/1/2002|1/5/2003|3/1/2003")>
-    <InlineData(clsListViewSorter.SortTypeEnum.NumCol, "10|9|100", "9|10|100")>
+    <InlineData(clsListViewSorter.SortTypeEnum.NumCol, "10|-5|9|100", "-5|9|10|100")>
     <InlineData(clsListViewSorter.SortTypeEnum.FileSizeCol, "1 MB|512 bytes|2.5 KB", "512 bytes|2.5 KB|1 MB")>
     Public Sub L11_ListViewSorting(ByVal sortType As clsListViewSorter.SortTypeEnum, ByVal strItems As String, ByVal strSorted As String)
         Dim lv As New ListView()

@@ -137,7 +137,8 @@ Public Class clsXML
 					obOut = Nothing
 				Else
 					' NOTE: xsd.exe casts PostgreSQL null data into MS DB-null and throws excep'n
-					obOut = IIf(CDbl(nodeChild.InnerText) = 1, True, False)
+					' Numeric text is True only for 1; words such as true or false read as Booleans.
+					obOut = If(IsNumeric(nodeChild.InnerText), CDbl(nodeChild.InnerText) = 1, CBool(nodeChild.InnerText))
 				End If
 			Case "number"
 				' A missing node and non-numeric text both yield Integer 0, while numeric text
@@ -165,13 +166,14 @@ Public Class clsXML
 	''' ----------------------------------------------------------------------------------------------------
 	Public Shared Function GetFirstElem(ByVal xmlDoc As System.Xml.XmlDocument, ByVal strTag As String, Optional ByVal strOutputType As String = "string") As Object
 		' GetElementsByTagName searches the whole document and only the first match is used. When
-		' no element has the tag, lst(0) is Nothing and reading InnerText throws.
+		' no element has the tag, Nothing is returned.
 		Dim lst As Xml.XmlNodeList
 		Dim strVal As String
 		Dim obOut As Object = Nothing
 
 		' VALIDATE
 		lst = xmlDoc.GetElementsByTagName(strTag)
+		If lst.Count = 0 Then Return obOut
 
 		' RETRIEVE
 		strVal = lst(0).InnerText

@@ -247,7 +247,6 @@ Public Class clsFileUtils
             Else
                 If bSetAttrib Then
                     AttribNew = AttribOriginal Or filAttrib
-                    File.SetAttributes(strPath, AttribNew)
                     Try
                         File.SetAttributes(strPath, AttribNew)
                     Catch ex As Exception
@@ -305,30 +304,32 @@ Public Class clsFileUtils
         File.SetLastWriteTimeUtc(strTarget, File.GetLastWriteTimeUtc(strSource))
         Dim chnk_len As Integer, fs_howmuchread As Long, status_total_read As Long
         Dim filesize As Long = clsFileUtils.FileSize(strSource)
-        Dim fs_from As FileStream = New FileStream(strSource, FileMode.Open)
-        Dim fs_to As FileStream = New FileStream(strTarget, FileMode.OpenOrCreate)
-        ' The label can carry a running byte total across several calls, so one count covers a
-        ' batch of files.
-        If Not lblStatus Is Nothing AndAlso IsNumeric(lblStatus.Text) Then status_total_read = CLng(lblStatus.Text)
-        Do
-            chnk_len = fs_from.Read(chnk, 0, chnk.Length)
-            If chnk_len > 0 Then
-                fs_to.Write(chnk, 0, chnk_len)
-                fs_howmuchread += chnk_len
-                ' Example: 3 MiB read of 12 MiB sets 25.
-                clsUtils.ProgressBarSetValueSafely(pbarProgress, CInt(Fix(clsUtils.PercentOf100(fs_howmuchread, filesize))))
-                ' Lets the UI repaint and lets a "STOP" written to the label be seen.
-                System.Windows.Forms.Application.DoEvents()
-                If Not lblStatus Is Nothing Then
-                    ' A stopped copy leaves a shorter target, so FileCompare still reports it as
-                    ' different.
-                    If lblStatus.Text = "STOP" Then Exit Do
-                    status_total_read += chnk_len
-                    lblStatus.Text = CStr(status_total_read)
+        ' The source is opened for reading only, so a read-only file or one another reader holds
+        ' can be copied. Using closes both files, also when a read or write fails.
+        Using fs_from As FileStream = New FileStream(strSource, FileMode.Open, FileAccess.Read), fs_to As FileStream = New FileStream(strTarget, FileMode.OpenOrCreate)
+            ' The label can carry a running byte total across several calls, so one count covers a
+            ' batch of files.
+            If Not lblStatus Is Nothing AndAlso IsNumeric(lblStatus.Text) Then status_total_read = CLng(lblStatus.Text)
+            Do
+                chnk_len = fs_from.Read(chnk, 0, chnk.Length)
+                If chnk_len > 0 Then
+                    fs_to.Write(chnk, 0, chnk_len)
+                    fs_howmuchread += chnk_len
+                    ' Example: 3 MiB read of 12 MiB sets 25.
+                    clsUtils.ProgressBarSetValueSafely(pbarProgress, CInt(Fix(clsUtils.PercentOf100(fs_howmuchread, filesize))))
+                    ' Lets the UI repaint and lets a "STOP" written to the label be seen.
+                    System.Windows.Forms.Application.DoEvents()
+                    If Not lblStatus Is Nothing Then
+                        ' A stopped copy leaves a shorter target, so FileCompare still reports it as
+                        ' different.
+                        If lblStatus.Text = "STOP" Then Exit Do
+                        status_total_read += chnk_len
+                        lblStatus.Text = CStr(status_total_read)
+                    End If
                 End If
-            End If
-        Loop Until chnk_len = 0
-        fs_from.Close() : fs_to.Flush() : fs_to.Close()
+            Loop Until chnk_len = 0
+            fs_to.Flush()
+        End Using
         chnk = Nothing
         ' Writing changed the last-write time, so it is copied from the source again here.
         File.SetLastWriteTimeUtc(strTarget, File.GetLastWriteTimeUtc(strSource))

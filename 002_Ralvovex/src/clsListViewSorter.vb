@@ -39,8 +39,8 @@ Public Class clsListViewSorter
                 ' Parsed with the current culture. Empty or unparsable text throws.
                 compareResult = Date.Compare(CDate(listViewX.SubItems(colIndex).Text), CDate(listViewY.SubItems(colIndex).Text))
             Case SortTypeEnum.NumCol
-                ' The "0" prefix makes an empty cell read as 0: "12" becomes "012", still 12.
-                compareResult = Decimal.Compare(CDec("0" & listViewX.SubItems(colIndex).Text), CDec("0" & listViewY.SubItems(colIndex).Text))
+                ' An empty cell reads as 0, and a negative number keeps its sign.
+                compareResult = Decimal.Compare(CDec(clsUtils.ToDouble(listViewX.SubItems(colIndex).Text)), CDec(clsUtils.ToDouble(listViewY.SubItems(colIndex).Text)))
             Case SortTypeEnum.FileSizeCol
                 compareResult = Decimal.Compare(CDec(clsFileSize.FormatBytesToNumber(listViewX.SubItems(colIndex).Text)), CDec(clsFileSize.FormatBytesToNumber(listViewY.SubItems(colIndex).Text)))
         End Select

@@ -14,7 +14,7 @@ Public Class clsProductKeyForm
         lblVersion.Text = "v" & clsStringUtils.StringBefore(Application.ProductVersion.ToString(), ".", True, 0)
 
 
-        lnkLabel.Links(0).LinkData = "http:\\www.vendor-site.example"
+        lnkLabel.Links(0).LinkData = "http://www.vendor-site.example"
 
         Me.AcceptButton = btnOK
         Me.CancelButton = btnOK

@@ -40,6 +40,7 @@ Public Class clsRegistry
         End Select
 
         RegKeyExists = Not (key Is Nothing)
+        If key IsNot Nothing Then key.Close()
 
     End Function
     ''' <summary>
@@ -56,11 +57,11 @@ Public Class clsRegistry
         Dim abValue() As Byte, strProfileKey As String, strOutlookVer As String
 
         strOutlookVer = OutlookMajorVer()
-        ' OutlookMajorVer returns an empty string when Outlook is not registered, and
-        ' Convert.ToInt32 then throws a FormatException. Versions below 15 keep profiles under
+        ' OutlookMajorVer returns an empty string when Outlook is not registered, which Val reads
+        ' as 0, so only the older key is looked at. Versions below 15 keep profiles under
         ' Windows Messaging Subsystem and later ones under the versioned Office key: 16 gives
         ' Office\16.0\Outlook\Profiles.
-        If Convert.ToInt32(strOutlookVer) < 15 Then
+        If Val(strOutlookVer) < 15 Then
             strProfileKey = "Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles"
         Else
             strProfileKey = "Software\Microsoft\Office\" & strOutlookVer & ".0\Outlook\Profiles"
@@ -130,6 +131,7 @@ Public Class clsRegistry
                                     ReDim Preserve strResult(UBound(strResult) + 1)
                                     strResult(UBound(strResult)) = strPSTFileLocation
                                 End If
+                                k.Close()
                             End If
                         End If
                     Next
@@ -153,7 +155,7 @@ Public Class clsRegistry
         Dim abValue() As Byte, strProfileKey As String, strOutlookVer As String
 
         strOutlookVer = OutlookMajorVer()
-        If Convert.ToInt32(strOutlookVer) < 15 Then
+        If Val(strOutlookVer) < 15 Then
             strProfileKey = "Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles"
         Else
             strProfileKey = "Software\Microsoft\Office\" & strOutlookVer & ".0\Outlook\Profiles"
@@ -207,6 +209,7 @@ Public Class clsRegistry
                                     ReDim Preserve strResult(UBound(strResult) + 1)
                                     strResult(UBound(strResult)) = strPSTFileLocation
                                 End If
+                                k.Close()
                             End If
                         End If
                     Next
@@ -236,7 +239,7 @@ Public Class clsRegistry
         '
         Dim aNoDupServices As New Dictionary(Of String, String)
         strOutlookVer = OutlookMajorVer()
-        If Convert.ToInt32(strOutlookVer) < 15 Then
+        If Val(strOutlookVer) < 15 Then
             strProfileKey = "Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles"
         Else
             strProfileKey = "Software\Microsoft\Office\" & strOutlookVer & ".0\Outlook\Profiles"
@@ -331,10 +334,12 @@ Public Class clsRegistry
                     End If
                     If aNoDupServices.ContainsKey(strNoDupSvc) Then strNoDupSvc = "*" & strNoDupSvc
                     ReDim Preserve strResult(UBound(strResult) + 1)
-                    ' Exactly one element is added per subkey. Only PST subkeys fill it, as
-                    ' name|location; every other subkey adds an empty string.
-                    strResult(UBound(strResult)) = strPSTFileLocation
+                    ' Exactly one element is added per subkey: its name, starred when it is a listed
+                    ' service, then name|location for a PST file, else what was read above.
+                    strResult(UBound(strResult)) = strNoDupSvc & "|" & If(strPSTFileLocation <> "", strPSTFileLocation, strOut)
+                    k.Close()
                 Next
+                skVendor.Close()
             End If
         End If
 
@@ -352,7 +357,7 @@ Public Class clsRegistry
         Dim strServiceType As String, strPSTFilePath As String
 
         strOutlookVer = OutlookMajorVer()
-        If Convert.ToInt32(strOutlookVer) < 15 Then
+        If Val(strOutlookVer) < 15 Then
             strProfileKey = "Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles"
         Else
             strProfileKey = "Software\Microsoft\Office\" & strOutlookVer & ".0\Outlook\Profiles"
@@ -437,6 +442,7 @@ Public Class clsRegistry
                                 ' Each entry is type|display name|path, such as PST|name|location,
                                 ' or EX1|name|value of 001e660b for an Exchange mailbox.
                                 strResult(UBound(strResult)) = strServiceType & "|" & strDisplayName & "|" & strPSTFilePath
+                                k.Close()
                             End If
                         End If
                     Next
@@ -465,6 +471,7 @@ Public Class clsRegistry
             ' string.
             strValue = k.GetValue("")
             strValue = clsStringUtils.SplitAtString(strValue, ".", False, True)
+            k.Close()
         End If
 
         OutlookMajorVer = strValue
@@ -507,7 +514,7 @@ Public Class clsRegistry
         Dim strOutlookVer As String
 
         strOutlookVer = OutlookMajorVer()
-        If Convert.ToInt32(strOutlookVer) < 15 Then
+        If Val(strOutlookVer) < 15 Then
             strProfilePath = "Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles"
         Else
             strProfilePath = "Software\Microsoft\Office\" & strOutlookVer & ".0\Outlook\Profiles"

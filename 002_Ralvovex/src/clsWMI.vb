@@ -49,14 +49,14 @@ Public Class clsWMI
     Public Shared Function DiskFree(Optional strDisk As String = "C:", Optional strServer As String = ".") As Double
         ' On any exception this falls through and returns 0.
         Try
-            Return GetObject("winmgmts:root\cimv2").get("win32_logicaldisk='" & strDisk & "'").freespace
+            Return GetObject("winmgmts:\\" & strServer & "\root\cimv2").get("win32_logicaldisk='" & strDisk & "'").freespace
         Catch ex As Exception
         End Try
     End Function
 
     Public Shared Function DiskSize(Optional strDisk As String = "C:", Optional strServer As String = ".") As Double
         Try
-            Return GetObject("winmgmts:root\cimv2").get("win32_logicaldisk='" & strDisk & "'").size
+            Return GetObject("winmgmts:\\" & strServer & "\root\cimv2").get("win32_logicaldisk='" & strDisk & "'").size
         Catch ex As Exception
         End Try
     End Function
