@@ -203,8 +203,10 @@ Public Class LibraryTests
         Assert.Equal({"1", "Personal|C:\mail\personal.pst"}, clsRegistry.OutlookPSTFiles2())
         Assert.Equal({Nothing, "Personal,C:\mail\personal.pst"}, clsRegistry.OutlookPSTFiles("Outlook"))
         Assert.Equal({"1", "PST|Personal|C:\mail\personal.pst"}, clsRegistry.OutlookServices2())
-        Registry.CurrentUser.CreateSubKey("Software\Microsoft\Office\16.0\Outlook\Profiles\Outlook\13dbb0c8aa05101a9bb000aa002fc45a").SetValue("001e3d09", "MSEMS")
-        Registry.CurrentUser.OpenSubKey("Software\Microsoft\Office\16.0\Outlook\Profiles\Outlook\13dbb0c8aa05101a9bb000aa002fc45a", True).SetValue("001f3001", Text.Encoding.Unicode.GetBytes("Mailbox - Ann" & ChrW(0)))
+        With Registry.CurrentUser.CreateSubKey("Software\Microsoft\Office\16.0\Outlook\Profiles\Outlook\13dbb0c8aa05101a9bb000aa002fc45a")
+            .SetValue("001e3d09", "MSEMS")
+            .SetValue("001f3001", Text.Encoding.Unicode.GetBytes("Mailbox - Ann" & ChrW(0)))
+        End With
         Assert.Equal({"*0102030405060708090a0b0c0d0e0f10|Personal|C:\mail\personal.pst", "0a0d020000000000c000000000000046|Unknown service 0 subkeys, 1 subvalues",
                       "13dbb0c8aa05101a9bb000aa002fc45a|Mailbox - Ann", "4", "9207f3e0a3b11019908b08002b2a56c2|Unknown service 0 subkeys, 1 subvalues"}, clsRegistry.OutlookServices().OrderBy(Function(x) x))
         Assert.Equal("C:\mail\archive.pst", clsRegistry.OutlookDefaultArchiveLocation())
