@@ -400,12 +400,12 @@ Partial Public Class frmMain
 
    End Sub
 
-   Private Sub LinkLabel4_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblRefreshPST.LinkClicked
+   Private Sub lnklblRefreshPST_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblRefreshPST.LinkClicked
       RefreshGridPST()
 
    End Sub
 
-   Private Sub LinkLabel5_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblRefreshStore.LinkClicked
+   Private Sub lnklblRefreshStore_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblRefreshStore.LinkClicked
       RefreshGridStores()
 
    End Sub
@@ -426,11 +426,11 @@ Partial Public Class frmMain
       RefreshGridStores()
    End Sub
 
-   Private Sub LinkLabel6_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblOpenStore.LinkClicked
+   Private Sub lnklblOpenStore_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblOpenStore.LinkClicked
       OpenContainingStores()
    End Sub
 
-   Private Sub lnklblOpen_LinkClicked_1(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblOpenPST.LinkClicked
+   Private Sub lnklblOpenPST_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnklblOpenPST.LinkClicked
       OpenContainingPST()
    End Sub
 

@@ -646,7 +646,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Clear"
-    Private Sub lnklblClear_LinkClicked(ByVal sender As System.Object, _
+    Private Sub lnklblResetSearch_LinkClicked(ByVal sender As System.Object, _
                                         ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) _
                                        Handles lnklblResetSearch.LinkClicked
         ' Defaults for a fresh search: no date filter, OR for addresses, no words or addresses,

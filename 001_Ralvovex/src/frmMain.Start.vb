@@ -39,7 +39,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         picLogoStart.Image = My.Resources.Excavator.ToBitmap
         picLogoSearch.Image = My.Resources.Excavator.ToBitmap
         picLogoAbout.Image = My.Resources.Excavator.ToBitmap
@@ -106,13 +106,13 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub Form1_Move(sender As Object, e As EventArgs) Handles MyBase.Move
+    Private Sub frmMain_Move(sender As Object, e As EventArgs) Handles MyBase.Move
 
         Call LogPosition()
 
     End Sub
 
-    Private Sub Form1_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
+    Private Sub frmMain_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
 
         Call LogPosition()
 
@@ -159,7 +159,7 @@ Partial Public Class frmMain
         Next
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnklblProfiles.LinkClicked
+    Private Sub lnklblProfiles_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnklblProfiles.LinkClicked
 
         frmProfiles.rdmSession = frdmSession
         frmProfiles.Icon = Me.Icon

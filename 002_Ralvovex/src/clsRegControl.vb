@@ -303,7 +303,7 @@ Public Class clsRegControl
     Private Function GetKey(Optional ByVal strSubKey As String = "", Optional ByVal bCreate As Boolean = False, Optional ByVal udtForceMainKey As ForceMainKey = ForceMainKey.None) As RegistryKey
         Dim MainKey As String
         Dim objKey As RegistryKey
-        Dim strPower As String
+        Dim strKeyPath As String
 
         ' The first path segment names the hive. An unrecognised name, or an override, falls
         ' through to the cases below, with CurrentUser as the fallback.
@@ -329,22 +329,22 @@ Public Class clsRegControl
 
         ' The rest of the path after the hive name is the subkey. For example,
         ' "HKEY_CURRENT_USER\Software\App" becomes "Software\App".
-        strPower = strKey.Remove(0, strKey.IndexOf("\") + 1)
+        strKeyPath = strKey.Remove(0, strKey.IndexOf("\") + 1)
         If strSubKey.Length > 0 Then
             If strSubKey.Substring(1, 1) = "\" Then
-                strPower &= strSubKey
+                strKeyPath &= strSubKey
             Else
-                strPower &= "\" & strSubKey
+                strKeyPath &= "\" & strSubKey
             End If
         End If
 
-        strPower = Replace(strPower, "\", "\\")
+        strKeyPath = Replace(strKeyPath, "\", "\\")
 
         ' The key is opened writable only when bCreate is set. A missing key then returns
         ' Nothing for loads, and callers fall back to their defaults.
-        GetKey = objKey.OpenSubKey(strPower, bCreate)
+        GetKey = objKey.OpenSubKey(strKeyPath, bCreate)
         If GetKey Is Nothing And bCreate Then
-            GetKey = objKey.CreateSubKey(strPower)
+            GetKey = objKey.CreateSubKey(strKeyPath)
         End If
 
     End Function

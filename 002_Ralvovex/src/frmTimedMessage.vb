@@ -31,7 +31,7 @@ Public Class frmTimedMessage
     ''' Runs once per second (Interval 1000). TimerStart(10) gives ten ticks, so the default fires
     ''' about 10 seconds after starting.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrSecond.Tick
+    Private Sub tmrSecond_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrSecond.Tick
         intTimeLeft -= 1
         lblSeconds.Text = intTimeLeft.ToString & " secs"
         If intTimeLeft <= 0 Then
