@@ -20,9 +20,7 @@ Partial Public Class frmMain
    ''' </summary>
    Private Function CalcPSTname(Optional dtDate As DateTime = Nothing, Optional strFolder As String = Nothing) As String
 
-      Dim strTarget As String = "*"
-
-      strTarget = txtTargetBaseName.Text
+      Dim strTarget As String = txtTargetBaseName.Text
 
       If chkSplitDate.Checked Then
          ' A DateTime parameter left as Nothing holds DateTime.MinValue, so a date of 1/1/0001 is
@@ -330,7 +328,6 @@ Partial Public Class frmMain
 
             Dim boolStoreBad As Boolean = False
 
-            boolStoreBad = False
             Try
                store = frdmSession.Stores.GetStoreFromID(strEntryID)
 
@@ -576,12 +573,9 @@ Partial Public Class frmMain
       End Select
    End Sub
    Private Sub DateRangeSettingsWrite()
-      Dim boolON As Boolean
-      boolON = True
-
       ' Select Case True: the first checked radio button sets the value. If none is checked, the
       ' stored setting is left as it was.
-      Select Case boolON
+      Select Case True
          Case rbDateRngMnths.Checked
             My.Settings.intDateRng123 = 1
          Case rbDateRngPrior.Checked

@@ -415,8 +415,7 @@ Partial Public Class frmMain
                     ' other stop signal.
                     Application.DoEvents() 'Allow eventhandler processing for buttons / interactions
                     'Don't update too often for response.
-                    Dim dtDisplayUpdateDifference = Now.Subtract(dtLastDisplayUpdate)
-                    Dim lngDifferenceSecs As Double = dtDisplayUpdateDifference.TotalSeconds
+                    Dim lngDifferenceSecs As Double = Now.Subtract(dtLastDisplayUpdate).TotalSeconds
                     ' Screen updates are throttled to once every fintRefreshSecs seconds. Rate
                     ' example: 300 items scanned since the last update, 5 seconds apart, gives
                     ' 300*60/5 = 3600 msgs/min.
@@ -458,8 +457,7 @@ Partial Public Class frmMain
                         If Not bErrcontinue Then
                             MsgBox("Error :" & fstrErrLast & System.Environment.NewLine _
                                 & "See log files folder (target PST files).")
-                            Dim bErrContinue2 As Boolean = clsUtils.AskYesNo("Try to continue?", "Please confirm")
-                            If bErrContinue2 Then
+                            If clsUtils.AskYesNo("Try to continue?", "Please confirm") Then
                                 If clsUtils.AskYesNo("Always continue if it happens again?", "Please confirm") Then
                                     bErrcontinue = True
                                 End If
@@ -744,7 +742,7 @@ Partial Public Class frmMain
             End If
 
             'Open the new PST store and folder to which search results will be copied
-            frdmStoreTarget = CType(frdmSession.Stores.AddPSTStore(Me.ucFldTarget.Folderpath & "\" & strPSTFileTarget, rdoStoreType.olStoreDefault, strPSTFileTarget), RDOStore)
+            frdmStoreTarget = frdmSession.Stores.AddPSTStore(Me.ucFldTarget.Folderpath & "\" & strPSTFileTarget, rdoStoreType.olStoreDefault, strPSTFileTarget)
 
             ' One row per file name, so reopening the same file does not add another.
             Dim drPST As dsetApp.tbPSTsRow = CType(Me.frmDsetApp.tbPSTs.Rows.Find(strPSTFileTarget), dsetApp.tbPSTsRow)

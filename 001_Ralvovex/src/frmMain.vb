@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.IO
 Imports Microsoft.Office.Interop
 Imports Redemption
-Imports Ralvovex_rdm
+Imports Ralvovex.rdm
 
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmMain

@@ -99,7 +99,7 @@ Public Class clsXML
 				If IsDate(strVal) Then obOut = CDate(strVal)
 			Case "bytes"
 				' FORMAT: 1KB
-				obOut = clsFileSize.FormatBytes(clsUtils.ToDouble(lst(0).InnerText.ToString))
+				obOut = clsFileSize.FormatBytes(clsUtils.ToDouble(strVal))
 			Case "boolean"
 				' Accepts "True" or "False" in any letter case, and numeric text, where nonzero is
 				' True. Any other text throws.

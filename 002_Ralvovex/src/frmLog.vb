@@ -43,7 +43,7 @@ Public Class frmLog
 		ControlBox = False
 		txtLog.Clear()
 		strMsg = _
-			Application.ProductName & " v" & clsStringUtils.StringBefore(Application.ProductVersion.ToString, ".", True, 2)
+			Application.ProductName & " v" & clsStringUtils.StringBefore(Application.ProductVersion, ".", True, 2)
 		strMsg &= " (Computer=" & Environment.MachineName & ", User=" & Environment.UserName & ") "
 		strMsg &= "--------------------------------------------------------------"
 		LogAppend(strMsg)
