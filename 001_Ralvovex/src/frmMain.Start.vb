@@ -74,8 +74,7 @@ Partial Public Class frmMain
         frmLog.Show()
         frmLog.Height = 200
         frmLog.LogInit()
-        Dim fnt As New System.Drawing.Font("Courier New", 8)
-        frmLog.LogFont(fnt)
+        frmLog.LogFont(New System.Drawing.Font("Courier New", 8))
         frmLog.ShowInTaskbar = False
 
         Call ShowStores()
@@ -84,7 +83,7 @@ Partial Public Class frmMain
 
         frmLog.LogAppend("Ready", True, True)
 
-        Text = Text + " v" + clsStringUtils.StringBefore(Application.ProductVersion.ToString, ".", True, 2)
+        Text = Text + " v" + clsStringUtils.StringBefore(Application.ProductVersion, ".", True, 2)
         lblProduct.Text = Text
 
         'Only explicit pos (design: Manual).
@@ -182,20 +181,19 @@ Partial Public Class frmMain
 
         dgvStores.Rows.Clear()
 
-        Dim strProfile As String = "" 'JIC
-        Dim strName As String = ""
+        Dim strName As String = "" 'JIC
+        Dim strFolder As String = ""
         Dim strFile As String = ""
-        Dim strCurrent As String = ""
+        Dim strEntryID As String = ""
 
         'Get stores from Settings, add to grid
         For Each strStoreSett As String In My.Settings.strsStores
             If strStoreSett <> "" Then
-                strProfile = strStoreSett.Split("|")(0)
-                strName = strStoreSett.Split("|")(1)
+                strName = strStoreSett.Split("|")(0)
+                strFolder = strStoreSett.Split("|")(1)
                 strFile = strStoreSett.Split("|")(2)
-                strCurrent = strStoreSett.Split("|")(3)
-                Dim R As New DataGridViewRow
-                Dim arrayColumns As String() = {strProfile, strName, strFile, strCurrent}
+                strEntryID = strStoreSett.Split("|")(3)
+                Dim arrayColumns As String() = {strName, strFolder, strFile, strEntryID}
                 dgvStores.Rows.Add(arrayColumns)
             End If
         Next strStoreSett
@@ -218,24 +216,23 @@ Partial Public Class frmMain
 
         If frmStores.ShowDialog = DialogResult.OK Then
             'Gather selected stores' settings
-            Dim strProfile As String = ""
             Dim strName As String = ""
+            Dim strFolder As String = ""
             Dim strFile As String = "" 'PST when importing/exporting
-            Dim strCurrent As String = "" 'Boolean
+            Dim strEntryID As String = ""
 
             'delete from settings
             My.Settings.strsStores.Clear()
 
             Dim R As DataGridViewRow
             For Each R In frmStores.TbStoresDataGridView.Rows
-                ' Column 0 is the selection checkbox, and the stored fields come from columns 2 to
-                ' 5.
-                If R.Cells(0).Value Then
-                    strProfile = R.Cells(2).Value 'hidden
-                    strName = R.Cells(3).Value
-                    strFile = R.Cells(4).Value
-                    strCurrent = R.Cells(5).Value 'hidden
-                    My.Settings.strsStores.Add(strProfile & "|" & strName & "|" & strFile & "|" & strCurrent)
+                ' The selection checkbox; the profile column is not stored.
+                If R.Cells("colSelect").Value Then
+                    strName = R.Cells("colName").Value
+                    strFolder = R.Cells("colFolder").Value
+                    strFile = R.Cells("colFile").Value
+                    strEntryID = R.Cells("colEntryID").Value 'hidden
+                    My.Settings.strsStores.Add(strName & "|" & strFolder & "|" & strFile & "|" & strEntryID)
                 End If
             Next R
 
@@ -331,7 +328,7 @@ Partial Public Class frmMain
         frmLog.LogAppend("   START SEARCH: " & My.Settings.strOperation, True, True)
         frmLog.LogAppend("---------- Search Criteria", True, False)
 
-        Dim frdmfStoreTopSrc As Redemption.RDOFolder
+        Dim rdmFolderTopSrc As Redemption.RDOFolder
         Dim strStore As String
         Dim strStoreID As String
         Dim bStoreSkip As Boolean
@@ -407,7 +404,7 @@ Partial Public Class frmMain
             frdmSession.Logon(My.Settings.strProfile)
         End If
 
-        frdmfStoreTopSrc = Nothing
+        rdmFolderTopSrc = Nothing
         ' The item total of the selected stores is taken after logon and before any store is
         ' searched.
         flngCountItemsTotal = RefreshGridStores()
@@ -476,17 +473,17 @@ Partial Public Class frmMain
 
         For Each rowStore As Object In dgvStores.Rows
 
-            ' Name and ID come from hidden columns of the grid that ShowStores filled from the
+            ' Name and ID come from the columns of the grid that ShowStores filled from the
             ' stored entries.
-            strStore = rowStore.Cells(0).Value 'hidden: store name
-            strStoreID = rowStore.Cells(3).Value 'hidden store id
+            strStore = rowStore.Cells("PSTName").Value
+            strStoreID = rowStore.Cells("EntryID").Value 'hidden store id
             'SELECT Folders FROM STORES
             Call frmLog.LogAppend("Searching '" & strStore & "'", True, False)
 
             bStoreSkip = False
             ' A store whose ID lookup fails is logged and skipped instead of ending the whole run.
             Try
-                frdmfStoreTopSrc = frdmSession.Stores.GetStoreFromID(strStoreID).IPMRootFolder
+                rdmFolderTopSrc = frdmSession.Stores.GetStoreFromID(strStoreID).IPMRootFolder
             Catch ex As Exception
                 bStoreSkip = True
                 fstrErrLast = ex.Message
@@ -498,7 +495,7 @@ Partial Public Class frmMain
                 frmLog.LogAppend(fstrErrLast, True, False)
                 frmLog.LogAppend("---- ", True, False)
             Else
-                Call SearchFolder("*" & strStore, frdmfStoreTopSrc, Redemption.rdoItemType.olMailItem)
+                Call SearchFolder("*" & strStore, rdmFolderTopSrc, Redemption.rdoItemType.olMailItem)
             End If
 
             ' The stop check sits outside the Try, so it also runs for a store that was skipped.
