@@ -8,19 +8,6 @@ Imports Redemption
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Controls"
-#End Region
-
-#Region "Private vars: walking folders / Display"
-#End Region
-
-#Region "Globals: Redemption"
-#End Region
-
-
-#Region "Private vars: Public folders / Safe access to target IMAP"
-#End Region
-
 #Region "Search, filter matches"
     Private Function SearchFolder(strName As String, rdmFolder As RDOFolder, Optional rdmDefaultItem As rdoItemType = rdoItemType.olMailItem) As Long
         'This is called multiple times before we finish, so let's save the return value to a longtype variable
@@ -640,13 +627,10 @@ Partial Public Class frmMain
     End Sub
 
 
-#Region "Control clearing / resetting"
-#End Region
-
 #Region "Clear"
     Private Sub lnklblResetSearch_LinkClicked(ByVal sender As System.Object, _
-                                        ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) _
-                                       Handles lnklblResetSearch.LinkClicked
+                                              ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) _
+                                             Handles lnklblResetSearch.LinkClicked
         ' Defaults for a fresh search: no date filter, OR for addresses, no words or addresses,
         ' deleted items included.
         chkFilterDates.Checked = False
@@ -678,9 +662,6 @@ Partial Public Class frmMain
         ' Once the user types a filter, Enter applies it.
         Me.AcceptButton = Me.btnFilterAddr
     End Sub
-#End Region
-
-#Region "Open Outlook"
 #End Region
 
 
