@@ -11,8 +11,6 @@ Imports Ralvovex.rdm
 Partial Public Class frmMain
    Inherits System.Windows.Forms.Form
 
-   'Required by the Windows Form Designer
-
    ''' <summary>
    ''' Builds the archive file name from the base name, an optional date suffix and an optional part
    ''' suffix. With no date or folder it returns a sample pattern for display. With a folder it

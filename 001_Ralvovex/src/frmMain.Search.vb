@@ -26,12 +26,10 @@ Partial Public Class frmMain
         Dim strNewLine As String = System.Environment.NewLine
 
         Dim rdoFolder2 As RDOFolder2
-        Dim strPSTFileTarget As String = ""
         Dim dtLastDisplayUpdate As Date = Now 'For screen updates / responsiveness - time & progerssbar
         Dim lngSubfolderCountFound As Long 'matches in subfolders
         Dim lngSubfoldersTotal As Long
         Dim lngSubfoldersCount As Long
-        Dim dblSearchProgressOverall As Double '=No. of folders processed/lngSubfoldersTotal
 
         ' You can use rdoFolder.Items.Count to determine the
         '    number of items in the folder. An error occurs if the
@@ -84,7 +82,6 @@ Partial Public Class frmMain
                     bParamAddr = True
                 End If
 
-                Dim strTarget As String = ""
                 Dim rdmItem As RDOMail = Nothing
                 Dim lngCountItem As Long = 0
 
@@ -296,8 +293,6 @@ Partial Public Class frmMain
                     Else
                         bDatesMsgParams = False
                     End If 'fi bDatesOk 
-
-                    Dim bStatsProcessed As Boolean = False 'Before we do any stats, and don't duplicate address extraction
 
                     'If we have a hit - cascade addresses, days onwards
                     If bDatesMsgParams Then
